@@ -51,6 +51,79 @@ Public Class frmMaze
     AddHandler Me.Load, AddressOf frmMaze_Load
   End Sub
 
+  Private Sub frmMaze_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Dim rnd As New System.Random()
+    Dim cX As Integer
+    Dim cY As Integer
+
+    初期設定()
+
+    '全ての枡を壁にする(既定値の0は階段になるため)
+    ReDim Cells(X_Count, Y_Count)
+    For cX = 0 To X_Count
+      For cY = 0 To Y_Count
+        Cells(cX, cY) = Cell.Wall
+      Next cY
+    Next cX
+
+    '迷路作成・・・偶数の枡から掘り始め、枝分かれがなくなるまで続ける
+    MyPoint = New Point((rnd.Next(X_Count \ 2) + 1) * 2, (rnd.Next(Y_Count \ 2) + 1) * 2)
+    Dim StartPoint As Point = MyPoint
+    Do Until StartPoint.IsEmpty
+      一筆(StartPoint.X, StartPoint.Y)
+      StartPoint = 枝分かれ()
+    Loop
+    Cells(MyPoint.X, MyPoint.Y) = Cell.MySelf
+
+    'コインとアイテムを別々の通路に配置
+    Dim Values() As Integer = {Cell.Coin, Cell.Boots, Cell.Clock, Cell.Drag, Cell.Pickax, Cell.Warp}
+    Dim Counts() As Integer = {Coin_Count, Boots_Count, Clock_Count, Drag_Count, Pickax_Count, Warp_Count}
+    For i As Integer = 0 To Values.Length - 1
+      For n As Integer = 1 To Counts(i)
+        Do
+          cX = rnd.Next(1, X_Count + 1)
+          cY = rnd.Next(1, Y_Count + 1)
+        Loop Until Cells(cX, cY) = Cell.Road
+        Cells(cX, cY) = Values(i)
+
+        Dim pic As New PictureBox
+        With pic
+          PanelScreen.Controls.Add(pic)
+          .BringToFront()  'picFloorの上に表示
+          .BackColor = Color.White
+          .Size = New Size(CellSize, CellSize)
+          .Left = picFloor.Left + (cX - 1) * CellSize
+          .Top = picFloor.Top + (cY - 1) * CellSize
+          .SizeMode = PictureBoxSizeMode.StretchImage
+          If Values(i) = Cell.Coin Then
+            .Name = "picCoin" & cX & "-" & cY
+            .Image = New Bitmap(CellSize, CellSize)
+            Graphics.FromImage(.Image).FillEllipse(Brushes.Gold, 0, 0, CellSize - 1, CellSize - 1)
+          Else
+            .Name = "picItem" & cX & "-" & cY
+            .Image = ImageListItem.Images(Values(i))
+          End If
+          If Values(i) = Cell.Warp Then  '出口出現まで非表示
+            .Visible = False
+            WarpPictureName = .Name
+          End If
+        End With
+      Next n
+    Next i
+    Pickax_Count = 0  '以降は持っているツルハシの数
+
+    picStairs.Image = ImageListItem.Images(Cell.Stairs)
+    picStairs.Size = New Size(CellSize, CellSize)
+    picMe.Size = New Size(CellSize, CellSize)
+
+    迷路描画()
+    picFloor.Size = picFloor.Image.Size
+    自己描画(30, MyPoint.X, MyPoint.Y)
+
+    Dim path As String = Application.StartupPath & "\bgm\" & "floor.wav"
+    My.Computer.Audio.Play(path, AudioPlayMode.BackgroundLoop)
+  End Sub
+
   Public Sub 初期設定()
     Coin_Count = GameCoinCount
     Select Case Floor
