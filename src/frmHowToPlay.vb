@@ -1,0 +1,3 @@
+Public Class frmHowToPlay
+
+End Class
