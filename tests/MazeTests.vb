@@ -71,35 +71,32 @@ Public Class MazeTests
 
     <Fact>
     Sub EachItemHasItsEffect()
+        GameCoinCount = 0  ' no coins, so no exit opens in the outer ring while walking
         frm = OpenFloor(7)
-        Dim before As Integer
-        Dim last As Keys
-
-        last = WalkBeside(frm, Find(frm, 1)(0))
-        before = frm.TimerMySelf.Interval
-        Press(frm, last)
-        Assert.Equal(before - 100, frm.TimerMySelf.Interval)
-
-        last = WalkBeside(frm, Find(frm, 3)(0))
-        before = frm.TimerMySelf.Interval
-        Press(frm, last)
-        Assert.Equal(before + 100, frm.TimerMySelf.Interval)
-
-        last = WalkBeside(frm, Find(frm, 2)(0))
-        before = CInt(Field(frm, "TimeLimit"))
-        Press(frm, last)
-        Assert.Equal(before + 60, Field(frm, "TimeLimit"))
-
-        For Each p In Find(frm, 4)
-            WalkOnto(frm, p)
+        Dim cells = CType(Field(frm, "Cells"), Integer(,))
+        Dim picked As New HashSet(Of Integer)
+        ' Every step is checked, since the way to one item may lead over another.
+        For Each item In Find(frm, 1).Concat(Find(frm, 2)).Concat(Find(frm, 3)).Concat(Find(frm, 4)).ToList()
+            For Each cell In PathTo(frm, item)
+                Dim kind = cells(cell.X, cell.Y)
+                Dim interval = frm.TimerMySelf.Interval
+                Dim time = CInt(Field(frm, "TimeLimit"))
+                Dim pickaxes = CInt(Field(frm, "Pickax_Count"))
+                StepTo(frm, cell)
+                picked.Add(kind)
+                Assert.Equal(interval + If(kind = 1, -100, If(kind = 3, 100, 0)), frm.TimerMySelf.Interval)
+                Assert.Equal(time + If(kind = 2, 60, 0), Field(frm, "TimeLimit"))
+                Assert.Equal(pickaxes + If(kind = 4, 1, 0), Field(frm, "Pickax_Count"))
+            Next
         Next
+        Assert.Superset(New HashSet(Of Integer) From {1, 2, 3, 4}, picked)
         Assert.Equal(2, Field(frm, "Pickax_Count"))
 
         ' The outer ring is never broken.
         WalkOnto(frm, New Point(2, 2))
         Press(frm, Keys.Up)
         Press(frm, Keys.Space)
-        Assert.Equal(Wall, CType(Field(frm, "Cells"), Integer(,))(2, 1))
+        Assert.Equal(Wall, cells(2, 1))
         Assert.Equal(2, Field(frm, "Pickax_Count"))
 
         ' A wall between two corridors breaks and one held pickax icon goes.
@@ -107,7 +104,7 @@ Public Class MazeTests
         WalkOnto(frm, New Point(inner.X, inner.Y - 1))
         Press(frm, Keys.Down)
         Press(frm, Keys.Space)
-        Assert.NotEqual(Wall, CType(Field(frm, "Cells"), Integer(,))(inner.X, inner.Y))
+        Assert.NotEqual(Wall, cells(inner.X, inner.Y))
         Assert.Equal(1, Field(frm, "Pickax_Count"))
         Dim held = frm.Controls.OfType(Of PictureBox)().Where(Function(pic) pic.Name.StartsWith("picItem"))
         Assert.Equal(1, held.Count(Function(pic) pic.Tag IsNot Nothing AndAlso CInt(pic.Tag) = 4 AndAlso pic.Visible))
@@ -130,10 +127,9 @@ Public Class MazeTests
 
     <Fact>
     Sub TheWarpAppearsWithTheExitAndLeadsToTheTopFloor()
+        GameCoinCount = 3
         frm = OpenFloor(10)
-        Do While Find(frm, 9).Count > 0
-            WalkOnto(frm, Find(frm, 9)(0))
-        Loop
+        CollectCoins(frm)
         WalkOnto(frm, Find(frm, 5)(0))
         Assert.Equal("Warp !! Try Top Floor.", frm.lblMessage.Text)
         Assert.Equal(59, Floor)
@@ -141,6 +137,7 @@ Public Class MazeTests
 
     <Fact>
     Sub ClearingTheTopFloorsCongratulatesAndMarksFloor59()
+        GameCoinCount = 3
         Clear59 = False
         frm = OpenFloor(59)
         ClearFloor(frm)

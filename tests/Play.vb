@@ -62,30 +62,41 @@ Module Play
         Return reached
     End Function
 
-    ''' <summary>Walks the shortest way to the cell beside target and returns the key of the last step.</summary>
-    Function WalkBeside(ByVal frm As frmMaze, ByVal target As Point) As Keys
+    ''' <summary>The cells of the shortest way from the player's cell to target.</summary>
+    Function PathTo(ByVal frm As frmMaze, ByVal target As Point) As List(Of Point)
         Dim reached = Reach(frm)
-        Dim path As New List(Of Integer)
+        Dim path As New List(Of Point)
         Dim p = target
         Do Until reached(p) = -1
-            path.Insert(0, reached(p))
+            path.Insert(0, p)
             p = New Point(p.X - StepX(reached(p)), p.Y - StepY(reached(p)))
         Loop
-        For i As Integer = 0 To path.Count - 2
-            Press(frm, StepKeys(path(i)))
-        Next
-        Return StepKeys(path(path.Count - 1))
+        Return path
     End Function
 
+    ''' <summary>Presses the arrow key toward a neighbouring cell.</summary>
+    Sub StepTo(ByVal frm As frmMaze, ByVal cell As Point)
+        Dim here = CType(Field(frm, "MyPoint"), Point)
+        For i As Integer = 0 To 3
+            If here.X + StepX(i) = cell.X AndAlso here.Y + StepY(i) = cell.Y Then Press(frm, StepKeys(i))
+        Next
+    End Sub
+
     Sub WalkOnto(ByVal frm As frmMaze, ByVal target As Point)
-        Press(frm, WalkBeside(frm, target))
+        For Each cell In PathTo(frm, target)
+            StepTo(frm, cell)
+        Next
+    End Sub
+
+    Sub CollectCoins(ByVal frm As frmMaze)
+        Do While Find(frm, 9).Count > 0
+            WalkOnto(frm, Find(frm, 9)(0))
+        Loop
     End Sub
 
     ''' <summary>Collects every coin, walks onto the exit and lets the message time out.</summary>
     Sub ClearFloor(ByVal frm As frmMaze)
-        Do While Find(frm, 9).Count > 0
-            WalkOnto(frm, Find(frm, 9)(0))
-        Loop
+        CollectCoins(frm)
         WalkOnto(frm, Find(frm, 10)(0))
         Raise(frm.TimerMessage, "OnTick", EventArgs.Empty)
     End Sub

@@ -44,6 +44,24 @@ Public Class TitleTests
         Assert.Contains("ワープ", shown)
     End Sub
 
+    <Fact>
+    Sub EachAnnouncementOpensTheNextFloorUntilAFloorIsLost()
+        Dim floors As New List(Of Integer)
+        Using frm As New frmMessage(), player As New Timer With {.Interval = 50}
+            AddHandler player.Tick, Sub()
+                                        For Each floorForm In Application.OpenForms.OfType(Of frmMaze)().Where(Function(m) m.DialogResult = DialogResult.None).ToList()
+                                            floors.Add(Floor)
+                                            floorForm.DialogResult = If(Floor < 3, DialogResult.OK, DialogResult.Abort)
+                                        Next
+                                    End Sub
+            Floor = 0
+            frm.Timer.Interval = 10
+            player.Start()
+            frm.ShowDialog()
+        End Using
+        Assert.Equal(New Integer() {1, 2, 3}, floors)
+    End Sub
+
     <Theory>
     <InlineData(3, 4)>
     <InlineData(10, 3)>
