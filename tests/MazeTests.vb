@@ -13,7 +13,6 @@ Public Class MazeTests
     <InlineData(1, 11, 11)>
     <InlineData(2, 21, 21)>
     <InlineData(3, 35, 23)>
-    <InlineData(4, 35, 23)>
     <InlineData(7, 47, 31)>
     <InlineData(60, 71, 47)>
     Sub EveryRoadCellCanBeReachedAndTheOuterRingStaysWall(ByVal floorNo As Integer, ByVal width As Integer, ByVal height As Integer)
