@@ -94,6 +94,11 @@ Public Class frmEnding
         ' With a 474 px client height this stops at Top -1375, after 275 ticks.
         If picBack.Top < -Me.ClientSize.Height * 3 + 50 Then
             TimerBack.Enabled = False
+            g_All.Dispose()
+            bmp.Dispose()
+            For i = 0 To 3
+                Backbrush(i).Dispose()
+            Next i
             If Clear59 Then ' 暇人用
                 ttl = vbCrLf & vbCrLf & "しかも、ワープを使わず、こつこつと" & vbCrLf & _
                               "登りつめた努力は、素晴らしいです！" & vbCrLf & _

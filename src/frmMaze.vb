@@ -98,7 +98,9 @@ Public Class frmMaze
           If Values(i) = Cell.Coin Then
             .Name = "picCoin" & cX & "-" & cY
             .Image = New Bitmap(CellSize, CellSize)
-            Graphics.FromImage(.Image).FillEllipse(Brushes.Gold, 0, 0, CellSize - 1, CellSize - 1)
+            Using g As Graphics = Graphics.FromImage(.Image)
+              g.FillEllipse(Brushes.Gold, 0, 0, CellSize - 1, CellSize - 1)
+            End Using
           Else
             .Name = "picItem" & cX & "-" & cY
             .Image = ImageListItem.Images(Values(i))
@@ -351,6 +353,7 @@ Public Class frmMaze
 
     With picFloor
       ' The bitmap has one CellSize square per cell, so floor 1 is 11 × 20 = 220 px square.
+      If .Image IsNot Nothing Then .Image.Dispose()
       .Image = New Bitmap(CellSize * X_Count, CellSize * Y_Count)
       g = Graphics.FromImage(.Image)
     End With
@@ -372,6 +375,7 @@ Public Class frmMaze
         g.FillRectangle(Rec, New RectangleF((cX - 1) * CellSize, (cY - 1) * CellSize, CellSize, CellSize))
       Next cY
     Next cX
+    g.Dispose()
 
 
   End Sub
@@ -382,6 +386,7 @@ Public Class frmMaze
 
     With picMe
       .Visible = True
+      If .Image IsNot Nothing Then .Image.Dispose()
       .Image = New Bitmap(CellSize, CellSize)
       g = Graphics.FromImage(picMe.Image)
 
@@ -393,6 +398,7 @@ Public Class frmMaze
     ' from 30 to 330, leaving the gap around 0. Angles run clockwise with y downward, so Up's gap
     ' centres on 270.
     g.FillPie(MySelfColor, New Rectangle(0, 0, CellSize, CellSize), Degree, 300)
+    g.Dispose()
 
   End Sub
 

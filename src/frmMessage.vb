@@ -32,6 +32,7 @@ Public Class frmMessage
 
                         Dim frm As New frmEnding()
                         frm.ShowDialog()
+                        frm.Dispose()
 
                     End If
                     Exit Select
@@ -45,6 +46,7 @@ Public Class frmMessage
                 ' Anything but OK ends the run.
                 Me.Close()
         End Select
+        f.Dispose()
 
     End Sub
 End Class

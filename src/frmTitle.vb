@@ -13,6 +13,7 @@ Public Class frmTitle
 
         Me.Hide()
         frm.ShowDialog()
+        frm.Dispose()
         Me.Show()
     End Sub
 
