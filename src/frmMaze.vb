@@ -219,7 +219,7 @@ Public Class frmMaze
     Dim cY As Integer
 
 
-    Dim rnd As New System.Random()
+    Static rnd As New System.Random()
 
     Do
       '選択開始セット
@@ -296,7 +296,7 @@ Public Class frmMaze
     Dim cX As Integer
     Dim cY As Integer
 
-    Dim rnd As New System.Random()
+    Static rnd As New System.Random()
 
     Dim Val As New List(Of Point)
 
