@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMaze
   Inherits System.Windows.Forms.Form

@@ -292,7 +292,6 @@ Public Class frmMaze
 
     Dim NextX As Integer
     Dim NextY As Integer
-    Dim Order As Integer
     Dim cX As Integer
     Dim cY As Integer
 
