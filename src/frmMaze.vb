@@ -634,16 +634,16 @@ Public Class frmMaze
   End Sub
 
   Public Sub 出口出現()
-    Dim rnd1 As New System.Random()
-    Dim selectWall As Integer = rnd1.Next(4)
+    Dim rnd As New System.Random()
+    Dim selectWall As Integer = rnd.Next(4)
     Dim selectOrder As Integer
     Select Case selectWall
       Case 0, 1  '上か下の壁に発生
         ' This yields only even positions, lining the exit up with a corridor. For X_Count = 11,
         ' Next(5) gives 0 to 4, so the exit lands at 2, 4, 6, 8 or 10.
-        selectOrder = (rnd1.Next(X_Count \ 2) + 1) * 2
+        selectOrder = (rnd.Next(X_Count \ 2) + 1) * 2
       Case 2, 3  '左か右の壁に発生
-        selectOrder = (rnd1.Next(Y_Count \ 2) + 1) * 2
+        selectOrder = (rnd.Next(Y_Count \ 2) + 1) * 2
     End Select
 
     Dim Point_X As Integer
