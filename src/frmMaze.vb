@@ -738,9 +738,9 @@ Public Class frmMaze
     TimerMessage.Enabled = False
 
     If TimeLimit = -1 Then
-      DialogResult = windows.forms.dialogresult.abort
+      DialogResult = DialogResult.Abort
     Else
-      DialogResult = windows.forms.dialogresult.ok
+      DialogResult = DialogResult.OK
     End If
 
   End Sub
