@@ -8,11 +8,7 @@ Public Class frmEnding
 
     Private Sub frmEnding_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim sndPlayer As String
-
-        sndPlayer = Application.StartupPath & "\bgm\end.wav"
-
-        My.Computer.Audio.Play(sndPlayer)
+        My.Computer.Audio.Play(Application.StartupPath & "\bgm\end.wav")
 
     End Sub
 
