@@ -613,13 +613,11 @@ Public Class frmMaze
   Public Sub アイテムゲット(ByVal Value As Integer)
     GetItem_Count += 1
     Dim picItem As New PictureBox
-    Dim Name As String
 
-    Name = "picItem" & GetItem_Count
     With picItem
       Me.Controls.Add(picItem)
 
-      .Name = Name
+      .Name = "picItem" & GetItem_Count
       .Tag = Value
       .Size = New Size(35, 35)
       ' Icons sit 35 px apart from x = 135, so the third item lands at 205.
