@@ -28,13 +28,11 @@ Public Class frmMessage
             Case DialogResult.OK
                 If Floor = 60 Then
                     Me.Close()
-                    If Floor = 60 Then
 
-                        Dim frm As New frmEnding()
-                        frm.ShowDialog()
-                        frm.Dispose()
+                    Dim frm As New frmEnding()
+                    frm.ShowDialog()
+                    frm.Dispose()
 
-                    End If
                     Exit Select
                 End If
 
