@@ -15,7 +15,6 @@ Public Class frmEnding
     Private Sub TimerStart_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerStart.Tick
         Dim sc(4) As Color ' 5パターンによるグラデーションのため
         Dim R As Rectangle
-        Dim myGraphics(3) As Graphics
         Dim i As Integer
 
         ' Disabled first so this tick runs only once.
